@@ -1,0 +1,29 @@
+Public Class ExportTests
+    Private Function AnalysedForm() As FenraRa.frmMain
+        AnalysedForm = ShowFormOnLog()
+        AnalysedForm.txtMinTimeSQL.Text = "1"
+        AnalysedForm.btnAnalyseSQL.PerformClick()
+    End Function
+
+    <Fact>
+    Public Sub ExportFileWritesTheGrid()
+        Dim frm As FenraRa.frmMain = AnalysedForm()
+        Dim sFile As String = IO.Path.GetTempFileName
+
+        Assert.Equal("", frm.ExportResults(sFile, 1))
+        Assert.Equal({"Line,ID,Time,SQL,Binds", """1"",""1C2A5F10"",""3.125"",""SELECT T1.ROW_ID FROM SIEBEL.S_CONTACT T1"}, IO.File.ReadAllLines(sFile).Take(2))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExportDataToFileExp1WritesTheTableOrGivesTheError()
+        Dim frm As FenraRa.frmMain = AnalysedForm()
+        Dim sFile As String = IO.Path.GetTempFileName
+
+        Assert.Equal("", frm.ExportResults(sFile, 3))
+        Assert.Equal({"""Line"",""ID"",""Time"",""SQL"",""Binds""", """1"",""1C2A5F10"",""3.125"",""SELECT T1.ROW_ID FROM SIEBEL.S_CONTACT T1"}, IO.File.ReadAllLines(sFile).Take(2))
+        ' A folder can't be written as a file
+        Assert.NotEqual("", frm.ExportResults(IO.Path.GetTempPath, 3))
+        frm.Close()
+    End Sub
+End Class
