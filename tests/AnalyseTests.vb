@@ -1,12 +1,8 @@
 Public Class AnalyseTests
     <Fact>
     Public Sub AnalyseSQLListsStatementsAtOrAboveTheMinimum()
-        Dim frm As FenraRa.frmMain = ShowFormOnLog()
-        Dim dtTable As DataTable
-
-        frm.txtMinTimeSQL.Text = "1"
-        frm.btnAnalyseSQL.PerformClick()
-        dtTable = frm.dgResults.DataSource
+        Dim frm As FenraRa.frmMain = AnalysedForm(True, "1")
+        Dim dtTable As DataTable = frm.dgResults.DataSource
 
         Assert.Equal(1, dtTable.Rows.Count)
         Assert.Equal({1L, "1C2A5F10", 3.125, "SELECT T1.ROW_ID FROM SIEBEL.S_CONTACT T1" & vbCrLf & "WHERE T1.ROW_ID = :1", "Bind variable 1: 1-ABC"}, dtTable.Rows(0).ItemArray)
@@ -18,12 +14,8 @@ Public Class AnalyseTests
 
     <Fact>
     Public Sub AnalyseLogListsPausesAtOrAboveTheMinimum()
-        Dim frm As FenraRa.frmMain = ShowFormOnLog()
-        Dim dtTable As DataTable
-
-        frm.txtMinTimeLog.Text = "3"
-        frm.btnAnalyseLog.PerformClick()
-        dtTable = frm.dgResults.DataSource
+        Dim frm As FenraRa.frmMain = AnalysedForm(False, "3")
+        Dim dtTable As DataTable = frm.dgResults.DataSource
 
         ' The pauses are 0, 3, 0 and 1 seconds
         Assert.Equal(1, dtTable.Rows.Count)
@@ -35,15 +27,11 @@ Public Class AnalyseTests
 
     <Fact>
     Public Sub UnreadableFileGivesMessageAndKeepsResults()
-        Dim frm As FenraRa.frmMain = ShowFormOnLog()
-        Dim dtTable As DataTable
-
         ' An empty minimum time means 0
-        frm.txtMinTimeSQL.Text = ""
-        frm.btnAnalyseSQL.PerformClick()
-        dtTable = frm.dgResults.DataSource
-        frm.txtFile.Text = IO.Path.Combine(IO.Path.GetTempPath, "FenraRaMissing.log")
+        Dim frm As FenraRa.frmMain = AnalysedForm(True, "")
+        Dim dtTable As DataTable = frm.dgResults.DataSource
 
+        frm.txtFile.Text = IO.Path.Combine(IO.Path.GetTempPath, "FenraRaMissing.log")
         Assert.NotEqual("", frm.AnalyseFile(True))
         Assert.Same(dtTable, frm.dgResults.DataSource)
         Assert.Equal("Lines: 9, rows: 2", frm.lblStatus.Text)

@@ -1,13 +1,7 @@
 Public Class ExportTests
-    Private Function AnalysedForm() As FenraRa.frmMain
-        AnalysedForm = ShowFormOnLog()
-        AnalysedForm.txtMinTimeSQL.Text = "1"
-        AnalysedForm.btnAnalyseSQL.PerformClick()
-    End Function
-
     <Fact>
     Public Sub ExportFileWritesTheGrid()
-        Dim frm As FenraRa.frmMain = AnalysedForm()
+        Dim frm As FenraRa.frmMain = AnalysedForm(True, "1")
         Dim sFile As String = IO.Path.GetTempFileName
 
         Assert.Equal("", frm.ExportResults(sFile, 1))
@@ -17,7 +11,7 @@ Public Class ExportTests
 
     <Fact>
     Public Sub ExportDataToFileExp1WritesTheTableOrGivesTheError()
-        Dim frm As FenraRa.frmMain = AnalysedForm()
+        Dim frm As FenraRa.frmMain = AnalysedForm(True, "1")
         Dim sFile As String = IO.Path.GetTempFileName
 
         Assert.Equal("", frm.ExportResults(sFile, 3))

@@ -21,6 +21,22 @@ Module mdlTestLog
         Return frm
     End Function
 
+    ''' <summary>
+    ''' Runs Analyse SQL (bSQL) or Analyse Log on that log with the minimum time given.
+    ''' </summary>
+    Function AnalysedForm(ByVal bSQL As Boolean, ByVal sMinTime As String) As FenraRa.frmMain
+        Dim frm As FenraRa.frmMain = ShowFormOnLog()
+
+        If bSQL Then
+            frm.txtMinTimeSQL.Text = sMinTime
+            frm.btnAnalyseSQL.PerformClick()
+        Else
+            frm.txtMinTimeLog.Text = sMinTime
+            frm.btnAnalyseLog.PerformClick()
+        End If
+        Return frm
+    End Function
+
     Private Function EventLine(ByVal sTime As String, ByVal sMsg As String) As String
         Return String.Join(vbTab, {"ObjMgrSqlLog", "Detail", "4", "0000000a5c1f0001:0", "2026-12-15 " & sTime, sMsg})
     End Function
