@@ -115,7 +115,11 @@ Public Class frmMain
     ''' </summary>
     Friend Function ExportResults(ByVal sFile As String, ByVal iFileType As Integer) As String
         If iFileType = 3 Then Return ExportDataToFileExp1(dtResults, sFile)
-        ExportFile(sFile, iFileType, dgResults, If(iFileType = 1, ",", vbTab))
+        Try
+            ExportFile(sFile, iFileType, dgResults, If(iFileType = 1, ",", vbTab))
+        Catch ex As Exception
+            Return ex.Message
+        End Try
         Return ""
     End Function
 

@@ -67,7 +67,7 @@ Module mdlGeneric
                         For j = 0 To dgData.Columns.Count - 1
                             If Not dgData.Rows(i).IsNewRow Then
                                 ' Cells are quoted but header texts are not.
-                                asFlds(j) = ControlChars.Quote & dgData(j, i).Value.ToString & ControlChars.Quote
+                                asFlds(j) = ControlChars.Quote & Convert.ToString(dgData(j, i).Value) & ControlChars.Quote
                             End If
                         Next
                         ' The new-row placeholder is skipped so no blank record is written.
@@ -80,7 +80,8 @@ Module mdlGeneric
                     System.IO.File.WriteAllText(sFileName, sbOutput.ToString)
 
                 Catch ex As Exception
-                    'just skip the errors
+                    'hand the error on to the caller
+                    Throw
 
                 End Try
             Case Else
@@ -117,6 +118,7 @@ Module mdlGeneric
     ''' </summary>
     Public Function ExportDataToFileExp1(ByRef dtTable As DataTable, ByVal sFile As String, Optional ByVal sSeparator As String = ",") As Object
         ExportDataToFileExp1 = ""
+        Dim swWriter As System.IO.StreamWriter = Nothing
         Try
 
             Dim asRow As String = ""
@@ -125,7 +127,7 @@ Module mdlGeneric
 
 
             Dim sbBuilder As New System.Text.StringBuilder()
-            Dim swWriter As New System.IO.StreamWriter(sFile)
+            swWriter = New System.IO.StreamWriter(sFile)
 
 
             'Write columns to CSV
@@ -141,7 +143,7 @@ Module mdlGeneric
                 asRow = ""
                 sbBuilder = New System.Text.StringBuilder()
                 For Each DColumn In dtTable.Columns
-                    sbBuilder.Append(asRow).Append(ControlChars.Quote).Append(DRow.Item(DColumn.Caption)).Append(ControlChars.Quote)
+                    sbBuilder.Append(asRow).Append(ControlChars.Quote).Append(DRow.Item(DColumn)).Append(ControlChars.Quote)
                     asRow = sSeparator
                 Next DColumn
                 swWriter.WriteLine(sbBuilder.ToString())
@@ -150,7 +152,7 @@ Module mdlGeneric
         Catch ex As Exception
             ExportDataToFileExp1 = ex.Message
         Finally
-
+            If swWriter IsNot Nothing Then swWriter.Close()
         End Try
     End Function
 
