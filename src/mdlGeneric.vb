@@ -121,7 +121,7 @@ Module mdlGeneric
         Dim swWriter As System.IO.StreamWriter = Nothing
         Try
 
-            Dim asRow As String = ""
+            Dim sPrefix As String = ""
             Dim DRow As DataRow
             Dim DColumn As DataColumn
 
@@ -132,19 +132,19 @@ Module mdlGeneric
 
             'Write columns to CSV
             For Each DColumn In dtTable.Columns
-                sbBuilder.Append(asRow).Append(ControlChars.Quote).Append(DColumn.Caption).Append(ControlChars.Quote)
+                sbBuilder.Append(sPrefix).Append(ControlChars.Quote).Append(DColumn.Caption).Append(ControlChars.Quote)
                 ' The separator goes before every field except the first.
-                asRow = sSeparator
+                sPrefix = sSeparator
             Next DColumn
             swWriter.WriteLine(sbBuilder.ToString())
 
             'Write rows to CSV
             For Each DRow In dtTable.Rows
-                asRow = ""
+                sPrefix = ""
                 sbBuilder = New System.Text.StringBuilder()
                 For Each DColumn In dtTable.Columns
-                    sbBuilder.Append(asRow).Append(ControlChars.Quote).Append(DRow.Item(DColumn)).Append(ControlChars.Quote)
-                    asRow = sSeparator
+                    sbBuilder.Append(sPrefix).Append(ControlChars.Quote).Append(DRow.Item(DColumn)).Append(ControlChars.Quote)
+                    sPrefix = sSeparator
                 Next DColumn
                 swWriter.WriteLine(sbBuilder.ToString())
             Next DRow
